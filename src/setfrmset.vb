@@ -244,6 +244,12 @@ Module setfrmset
                 WriteINI("tips" & Trim(itm + 1), "tipstype", tipsclass(itm).tipstype, path)
             End If
 
+            If tipsclass(itm).isLunarCalendar <> .ChkChineseDate.Checked Then
+                CheckType = True
+                tipsclass(itm).isLunarCalendar = .ChkChineseDate.Checked
+                WriteINI("tips" & Trim(itm + 1), "isLunarCalendar", If(tipsclass(itm).isLunarCalendar, "1", "0"), path)
+            End If
+
             ''如果任务名称发生了变化 那么保存，列表需要更新
             If tipsclass(itm).name <> .Txtname.Text Then
                 CheckType = True
@@ -1004,6 +1010,7 @@ Module setfrmset
         Else
             Frmset.Left = Frmmain.Left + Frmmain.Width - 7
         End If
+        isnew = False
         Frmset.Visible = True
         Dim tipsID As Integer, timestr As String
         With Frmset
