@@ -11,7 +11,15 @@ Module Mdlmain
     Public type6time As Date, type7time As Date
     Public isGetType6Time As Boolean = False, isGetType7Time As Boolean = False
 
-    Public Declare Ansi Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Integer, ByVal hwndCallback As IntPtr) As Integer
+    Private Declare Ansi Function mciSendStringA Lib "winmm.dll" (ByVal lpstrCommand As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Integer, ByVal hwndCallback As IntPtr) As Integer
+
+    ''' <summary>
+    ''' Sends an MCI command. Mono cannot copy the reply back into Nothing, so an empty string takes its place.
+    ''' </summary>
+    Public Function mciSendString(ByVal lpstrCommand As String, ByRef lpstrReturnString As String, ByVal uReturnLength As Integer, ByVal hwndCallback As IntPtr) As Integer
+        If lpstrReturnString Is Nothing Then lpstrReturnString = ""
+        Return mciSendStringA(lpstrCommand, lpstrReturnString, uReturnLength, hwndCallback)
+    End Function
 
     Private Function ReadLines(ByVal file As String) As List(Of String)
         If IO.File.Exists(file) Then Return New List(Of String)(IO.File.ReadAllLines(file, Text.Encoding.UTF8))
