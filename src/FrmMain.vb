@@ -741,7 +741,7 @@ Public Class Frmmain
 
     End Sub
     Private Sub 访问官网ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 访问官网ToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("http://www.reminder.example")
+        ShellOpen("http://www.reminder.example")
     End Sub
     Private Sub 关于软件ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 关于软件ToolStripMenuItem.Click
         Frmabout.Show()
@@ -973,7 +973,7 @@ Public Class Frmmain
         Try
             ' Opens help.chm from the startup folder through the shell; a missing file or a
             ' missing viewer lands in the Catch.
-            System.Diagnostics.Process.Start(Application.StartupPath + "\help.chm")
+            ShellOpen(Application.StartupPath + "\help.chm")
         Catch ex As Exception
             MsgBox("找不到帮助文件!")
         End Try

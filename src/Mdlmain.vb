@@ -254,6 +254,21 @@ Module Mdlmain
     End Sub
 
     ''' <summary>
+    ''' Opens a document or URL through the shell. Mono 6.8 gives up before it hands either to
+    ''' xdg-open, so off Windows xdg-open is started here and, as Mono means to, waited for; a
+    ''' failure throws as Process.Start does.
+    ''' </summary>
+    Public Sub ShellOpen(ByVal target As String)
+        If Environment.OSVersion.Platform <> PlatformID.Unix Then
+            Process.Start(target)
+            Return
+        End If
+        Dim opener As Process = Process.Start("xdg-open", """" & target.Replace("\", "/") & """")
+        opener.WaitForExit()
+        If opener.ExitCode <> 0 Then Throw New ComponentModel.Win32Exception(2)
+    End Sub
+
+    ''' <summary>
     ''' Stops and closes every MCI device.
     ''' </summary>
     Public Sub delall()
