@@ -172,7 +172,8 @@ Module Mdlmain
     End Function
 
     Private Function NowSecond() As Date
-        Return Now.AddTicks(-(Now.Ticks Mod TimeSpan.TicksPerSecond))
+        Dim current As Date = Now
+        Return current.AddTicks(-(current.Ticks Mod TimeSpan.TicksPerSecond))
     End Function
 
     ''' <summary>
