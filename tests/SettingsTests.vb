@@ -1,7 +1,5 @@
 ' The settings panel and the options menu: start with the computer, the pop-up's position, the
 ' website and the help file.
-Imports Microsoft.Win32
-
 Public Class SettingsTests
     Private ReadOnly Settings As String = Application.StartupPath & "/setting.ini"
 

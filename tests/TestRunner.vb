@@ -1,9 +1,5 @@
 ' Runs every test on this thread, where the program's default forms live, lists the failures and
 ' ends with "N passed, N failed"; the exit code is 1 when a test failed or none ran.
-Imports NUnit.Framework.Api
-Imports NUnit.Framework.Interfaces
-Imports NUnit.Framework.Internal
-
 Module TestRunner
     <STAThread>
     Function Main() As Integer

@@ -1,8 +1,6 @@
 ' Shared by the tests: the main window started as the program starts it, reminder files written
 ' through the program's own AppendTips and loaded by readini, and answers to the modal windows
 ' that would otherwise wait for a person.
-Imports System.Reflection
-
 <SetUpFixture>
 Public Class TestSetUp
     ''' <summary>
