@@ -47,6 +47,13 @@ Public Class Frmset
         If ChkChineseDate.Checked Then CBChineseDay.Text = FrmCalendar.Cdr.GetChineseDateTime(DTDate.Value, 1)
     End Sub
 
+    ''' <summary>
+    ''' Moves the picked date to the lunar day chosen in the list, as SetFrmsetSetting does.
+    ''' </summary>
+    Private Sub CBChineseDay_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBChineseDay.SelectedIndexChanged
+        If CBChineseDay.SelectedIndex >= 0 Then DTDate.Value = CDate(FrmCalendar.Cdr.CtoGDay(CBChineseDay.Text))
+    End Sub
+
     Private Sub Lblmusictype_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lblmusictype.Click
         Select Case Lblmusictype.Text
             Case "连续播放" : Lblmusictype.Text = "播放一次"

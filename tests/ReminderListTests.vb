@@ -25,6 +25,18 @@ Public Class ReminderListTests
         Assert.That({saved.name, saved.tipstext, saved.tipstime, saved.tipstype, saved.isvalid, saved.tipsmusic, saved.tipsmusictype},
                     [Is].EqualTo({"交电费", "网上银行", expected, 1, "有效", "ring.wav", 1}))
         Assert.That(Column(2), [Is].EqualTo({expected}))
+        MainWindow.TSMnew.PerformClick()
+        With EditForm
+            .Txtname.Text = "生日"
+            .Txttipstext.Text = "农历"
+            .ChkChineseDate.Checked = True
+            .CBChineseDay.SelectedIndex = 4
+            expected = My.MyProject.Forms.FrmCalendar.Cdr.GetChineseDateTime(Today.AddDays(4), 0) & " " & .DTTime.Value.ToString("HH:mm")
+            Assert.That(Answer(Sub() .Btnok.PerformClick()), [Is].Empty)
+        End With
+        saved = ReadTips(path)(1)
+        Assert.That({saved.tipstime, saved.isLunarCalendar}, [Is].EqualTo({expected, True}))
+        Assert.That(Column(3), [Is].EqualTo({"有效", "有效"}))
     End Sub
 
     <Test>
