@@ -90,14 +90,15 @@ Public Class Frmmain
 
     Private Sub Frmmain_Load(sender As Object, e As EventArgs) Handles Me.Load
 
-        ' The Catch below is empty, so an exception at any startup step silently skips the
-        ' remaining steps, including enabling the Timer.
+        ' An exception at any startup step skips the remaining steps; the Catch below shows it
+        ' and still enables the Timer.
         Try
             ' Counts running processes with this executable's name; a count above one means
             ' another copy is already open.
             If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then
                 MessageBox.Show("程序已经打开，请勿重复运行！")
                 Application.Exit()
+                Exit Sub
             End If
 
             LblSoftName.BackColor = Color.Transparent
@@ -108,7 +109,8 @@ Public Class Frmmain
             Call readSettingInI()
             Call readini()
 
-            ' The Timer is enabled only after readSettingInI and readini have both run.
+            ' The Timer is enabled here once readSettingInI and readini have both run, or by the
+            ' Catch after a failure.
             Timer.Enabled = True
             ' Showing and immediately hiding FrmCalendar creates its window and controls up front;
             ' Timer_Tick and the pause handler read FrmCalendar.Cdr for lunar conversions.
@@ -117,6 +119,8 @@ Public Class Frmmain
 
 
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Timer.Enabled = True
         End Try
 
 
@@ -178,11 +182,12 @@ Public Class Frmmain
             Dim R1 As Microsoft.Win32.RegistryKey
 
 
-            R1 = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+            R1 = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
 
             ' The Run value is named after ProductName and points at ProductName.exe in the
             ' startup folder, so the path is correct only when the executable carries that name.
             R1.SetValue(Application.ProductName, Application.StartupPath + "\" + Application.ProductName + ".exe")
+            R1.Close()
 
 
             WriteINI("Options", "Autostart", "1", Application.StartupPath + "\setting.ini")
@@ -192,12 +197,13 @@ Public Class Frmmain
             Dim R1 As Microsoft.Win32.RegistryKey
 
 
-            R1 = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+            R1 = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
 
             ' On Error Resume Next stays active for the rest of this handler, so deleting a value
             ' that does not exist, or any later error, is ignored.
             On Error Resume Next
             R1.DeleteValue(Application.ProductName)
+            R1.Close()
 
 
             WriteINI("Options", "Autostart", "0", Application.StartupPath + "\setting.ini")
@@ -248,7 +254,11 @@ Public Class Frmmain
                     ' date and Substring(11, 5) the time.
                     If tipsclass(x).isLunarCalendar = True Then
 
-                        If tipsclass(x).isvalid <> "暂停" And FrmCalendar.Cdr.CtoGDay2(tipsclass(x).tipstime.Substring(0, InStr(tipsclass(x).tipstime, " ") - 1)).ToString("yyyy/MM/dd") + " " + tipsclass(x).tipstime.Substring(InStr(tipsclass(x).tipstime, " "), tipsclass(x).tipstime.Length - InStr(tipsclass(x).tipstime, " ")) + ":00" = Now.ToString("yyyy/MM/dd HH:mm:ss") Then
+                        ' The match is worked out first, so a tipstime that makes it throw leaves
+                        ' lunarDue False instead of resuming inside the If below.
+                        Dim lunarDue As Boolean = False
+                        lunarDue = tipsclass(x).isvalid <> "暂停" And FrmCalendar.Cdr.CtoGDay2(tipsclass(x).tipstime.Substring(0, InStr(tipsclass(x).tipstime, " ") - 1)).ToString("yyyy/MM/dd") + " " + tipsclass(x).tipstime.Substring(InStr(tipsclass(x).tipstime, " "), tipsclass(x).tipstime.Length - InStr(tipsclass(x).tipstime, " ")) + ":00" = Now.ToString("yyyy/MM/dd HH:mm:ss")
+                        If lunarDue Then
 
                             If tipnum(0) = -1 Then
                                 tipnum(0) = x
@@ -518,6 +528,7 @@ Public Class Frmmain
             Dim myStreamReader As IO.StreamReader
             '-获取服务器返回流
             myStreamReader = New IO.StreamReader(myHttpRequest.GetResponse.GetResponseStream)
+            Using myStreamReader
             '-读取流的所有字符
 
             Dim sourceCode As String
@@ -534,6 +545,7 @@ Public Class Frmmain
             Else
                 MsgBox("已是最新！")
             End If
+            End Using
 
         Catch ex As Exception
             MsgBox("无法打开网络，请稍后再试！")
@@ -824,9 +836,10 @@ Public Class Frmmain
             Dim R1 As Microsoft.Win32.RegistryKey
 
 
-            R1 = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+            R1 = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
 
             R1.SetValue(Application.ProductName, Application.StartupPath + "\" + Application.ProductName + ".exe")
+            R1.Close()
 
 
             WriteINI("Options", "Autostart", "1", Application.StartupPath + "\setting.ini")
@@ -835,10 +848,11 @@ Public Class Frmmain
 
             Dim R1 As Microsoft.Win32.RegistryKey
 
-            R1 = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+            R1 = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
 
             On Error Resume Next
             R1.DeleteValue(Application.ProductName)
+            R1.Close()
 
             WriteINI("Options", "Autostart", "0", Application.StartupPath + "\setting.ini")
 

@@ -6,7 +6,7 @@ Module UpdateChecker
         Dim s_Req As System.Net.HttpWebRequest = System.Net.HttpWebRequest.Create("http://updates.example/" & filename)
         Try
             '发送请求，获得响应的结果
-            Dim stmReader As New System.IO.StreamReader(s_Req.GetResponse.GetResponseStream)
+            Using stmReader As New System.IO.StreamReader(s_Req.GetResponse.GetResponseStream)
             Dim strhtml As String = stmReader.ReadToEnd
             Dim isnew As String = strhtml
             stmReader.Close()
@@ -18,6 +18,7 @@ Module UpdateChecker
             Else
                 MsgBox("已是最新！")
             End If
+            End Using
         Catch ex As Exception
             MsgBox("无法打开网络，请稍后再试！")
         End Try

@@ -34,8 +34,8 @@ Module setfrmset
         Dim isweekselect As Boolean = True
         With Frmset
             ''任务名称、提醒文本检测
-            If .Txtname.Text = "" And Replace(.Txtname.Text, " ", "") = "" Then error_str = "任务名称为空"
-            If .Txttipstext.Text = "" And Replace(.Txttipstext.Text, " ", "") = "" Then
+            If .Txtname.Text = "" Or Replace(.Txtname.Text, " ", "") = "" Then error_str = "任务名称为空"
+            If .Txttipstext.Text = "" Or Replace(.Txttipstext.Text, " ", "") = "" Then
                 If error_str.Length > 0 Then error_str += "、任务备注为空" Else error_str += "任务备注为空"
             End If
 
@@ -72,10 +72,10 @@ Module setfrmset
                         End If
                     End If
                 Case 6  ''检测循环周期
-                    ' The three text boxes are converted to numbers for the comparison. The entry
+                    ' The three text boxes go through Val, so an empty box counts as 0. The entry
                     ' passes when at least one of day, hour or minute is positive, so 0/0/15
                     ' passes and 0/0/0 fails.
-                    If .TxtCircleDay.Text > 0 Or .TxtCircleHour.Text > 0 Or .TxtCircleMinute.Text > 0 Then
+                    If Val(.TxtCircleDay.Text) > 0 Or Val(.TxtCircleHour.Text) > 0 Or Val(.TxtCircleMinute.Text) > 0 Then
                     Else
                         If error_str.Length > 0 Then
                             error_str += "、循环重复中天/时/分有为0"
@@ -189,7 +189,7 @@ Module setfrmset
                         tipstime = "每年" & .DTDate.Value.ToString("MM/dd") & " " & .DTTime.Value.ToString("HH:mm")
                     End If
                 Case 6
-                    If .TxtCircleDay.Text > 0 Or .TxtCircleHour.Text > 0 Or .TxtCircleMinute.Text > 0 Then
+                    If Val(.TxtCircleDay.Text) > 0 Or Val(.TxtCircleHour.Text) > 0 Or Val(.TxtCircleMinute.Text) > 0 Then
                     Else
                         MsgBox("循环周期中天数、小时数或分钟数为0！")
                         ' Rebuilds the three boxes from the stored text. The part after the last
@@ -205,11 +205,11 @@ Module setfrmset
                         Exit Sub
                     End If
 
-                    ' The result looks like "yyyy/MM/dd HH:mm 1/2/30". Str turns each box into a
-                    ' number and back, so "05" is stored as "5", and Trim removes the leading
-                    ' space Str gives positive numbers.
+                    ' The result looks like "yyyy/MM/dd HH:mm 1/2/30". Val and Str turn each box
+                    ' into a number and back, so "05" is stored as "5" and "" as "0", and Trim
+                    ' removes the leading space Str gives positive numbers.
                     tipstime = .DTDate.Value.ToString("yyyy/MM/dd") & " " & .DTTime.Value.ToString("HH:mm") & " " &
-                        Trim(Str(.TxtCircleDay.Text)) & "/" & Trim(Str(.TxtCircleHour.Text)) & "/" & Trim(Str(.TxtCircleMinute.Text))
+                        Trim(Str(Val(.TxtCircleDay.Text))) & "/" & Trim(Str(Val(.TxtCircleHour.Text))) & "/" & Trim(Str(Val(.TxtCircleMinute.Text)))
 
                     isGetType6Time = False
                 Case 7
@@ -330,14 +330,14 @@ Module setfrmset
         End With
     End Sub
     ''' <summary>
-    ''' Selects the stored music name in CBmusic. FindString matches the first item that starts with
-    ''' that name, ignoring case. A name not found is appended and selected, so the stored value
+    ''' Selects the stored music name in CBmusic. FindStringExact matches the item with exactly that
+    ''' name, ignoring case. A name not found is appended and selected, so the stored value
     ''' still appears.
     ''' </summary>
     Public Sub setcbmusic(itm As Integer)
         With Frmset
-            If .CBmusic.FindString(tipsclass(itm).tipsmusic) >= 0 Then
-                .CBmusic.Text = .CBmusic.Items(.CBmusic.FindString(tipsclass(itm).tipsmusic))
+            If .CBmusic.FindStringExact(tipsclass(itm).tipsmusic) >= 0 Then
+                .CBmusic.Text = .CBmusic.Items(.CBmusic.FindStringExact(tipsclass(itm).tipsmusic))
             Else
                 .CBmusic.Items.Add(tipsclass(itm).tipsmusic)
                 .CBmusic.Text = .CBmusic.Items(.CBmusic.Items.Count - 1)

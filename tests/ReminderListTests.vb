@@ -37,6 +37,17 @@ Public Class ReminderListTests
         saved = ReadTips(path)(1)
         Assert.That({saved.tipstime, saved.isLunarCalendar}, [Is].EqualTo({expected, True}))
         Assert.That(Column(3), [Is].EqualTo({"有效", "有效"}))
+        MainWindow.TSMnew.PerformClick()
+        With EditForm
+            .Txtname.Text = "喝水"
+            .Txttipstext.Text = "循环"
+            setLbltype6()
+            .TxtCircleDay.Text = ""
+            .TxtCircleMinute.Text = "15"
+            expected = .DTDate.Value.ToString("yyyy/MM/dd") & " " & .DTTime.Value.ToString("HH:mm") & " 0/0/15"
+            .Btnok.PerformClick()
+        End With
+        Assert.That(ReadTips(path)(2).tipstime, [Is].EqualTo(expected))
     End Sub
 
     <Test>

@@ -5,7 +5,7 @@ Public Class SettingsTests
 
     <Test>
     Public Sub AutostartWritesAndRemovesTheRunValue()
-        Dim run As String = "HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Run"
+        Dim run As String = "HKEY_CURRENT_USER\SOFTWARE\Microsoft\Windows\CurrentVersion\Run"
         MainWindow.mnuAutoStart.Checked = False
         MainWindow.mnuAutoStart.PerformClick()
         Assert.That(Registry.GetValue(run, Application.ProductName, Nothing), [Is].EqualTo(Application.StartupPath & "\" & Application.ProductName & ".exe"))
@@ -17,7 +17,7 @@ Public Class SettingsTests
 
     ''' <summary>
     ''' The position is stored one above the list index once setting.ini exists, read back at the
-    ''' start, and places each pop-up.
+    ''' start, and places each pop-up; one the list lacks is reported and the Timer still starts.
     ''' </summary>
     <Test>
     Public Sub PopUpPositionIsStoredAndUsed()
@@ -34,6 +34,10 @@ Public Class SettingsTests
             Dim area As Rectangle = Screen.PrimaryScreen.WorkingArea
             Assert.That(tip.Location, [Is].EqualTo(New Point(area.Right - tip.Width, area.Bottom - tip.Height)))
         End Using
+        WriteINI("Options", "TipStartPosition", "9", Settings)
+        Assert.That(Answer(Sub() Raise("Frmmain_Load")), Has.Count.EqualTo(1))
+        Assert.That(MainWindow.Timer.Enabled, [Is].True)
+        MainWindow.Timer.Enabled = False
     End Sub
 
     ''' <summary>

@@ -12,7 +12,7 @@ Public Class TestSetUp
         File.Delete(path)
         File.Delete(Application.StartupPath & "/setting.ini")
         File.WriteAllBytes(Application.StartupPath & "/ring.wav", New Byte(43) {})
-        Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run").Close()
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run").Close()
         MainWindow.Show()
         MainWindow.Timer.Enabled = False
     End Sub

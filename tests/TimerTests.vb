@@ -12,7 +12,7 @@ Public Class TimerTests
 
     ''' <summary>
     ''' Every type, lunar ones too, due at the coming minute matches in its first second and opens
-    ''' a pop-up; a paused one and one for another weekday do not.
+    ''' a pop-up; a paused one, one for another weekday and a lunar one-off with no time do not.
     ''' </summary>
     <Test>
     Public Sub RemindersOfEveryTypeFallDueOnTheirMinute()
@@ -23,7 +23,8 @@ Public Class TimerTests
                Tip("每月", "每月/" & due.Day & "/ " & hm, 4), Tip("农历每月", "每月/" & Cdr.GetChineseDateTime(due, 6) & "/ " & hm, 4, lunar:=True),
                Tip("每年", "每年" & due.ToString("MM/dd") & " " & hm, 5), Tip("农历每年", "每年" & Cdr.GetChineseDateTime(due, 7) & " " & hm, 5, lunar:=True),
                Tip("循环", due.AddDays(-2).ToString("yyyy/MM/dd HH:mm") & " 1/0/0", 6), Tip("自定义", due.ToString("yyyy/MM/dd") & "|1天 " & hm & " 1 x|", 7),
-               Tip("暂停", "每天" & hm, 2, "暂停"), Tip("别的周几", "每周" & weektochinese(due.AddDays(1).DayOfWeek) & "/ " & hm, 3))
+               Tip("暂停", "每天" & hm, 2, "暂停"), Tip("别的周几", "每周" & weektochinese(due.AddDays(1).DayOfWeek) & "/ " & hm, 3),
+               Tip("农历无时间", Cdr.GetChineseDateTime(due, 0), 1, lunar:=True))
         Raise("Timer_Tick")
         Assert.That(tipnum, [Is].EqualTo({-1}))
         Do While Now < due
