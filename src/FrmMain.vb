@@ -30,7 +30,7 @@ Public Class Frmmain
     ''' Minimizing hides the window entirely, leaving only the tray icon; the icon's double-click
     ''' handler resets WindowState to Normal before showing it again.
     ''' </summary>
-    Private Sub Frmain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub Frmmain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         If Me.WindowState = FormWindowState.Minimized Then
 
             Me.Hide()
@@ -160,7 +160,7 @@ Public Class Frmmain
     Private Sub PicMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicMin.Click
         Me.Hide()
     End Sub
-    Private Sub 显示界面ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMenuShowMain.Click
+    Private Sub TSMenuShowMain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMenuShowMain.Click
         Me.Show()
         Me.Focus()
     End Sub
@@ -175,7 +175,7 @@ Public Class Frmmain
     ''' The designer does not turn on CheckOnClick for this item, so the handler flips Checked
     ''' itself and then acts on the new value.
     ''' </summary>
-    Private Sub 开机启动ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAutoStart.Click
+    Private Sub mnuAutoStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAutoStart.Click
         'mnuAutoStart为ContextMenuStrip的自启动菜单
         mnuAutoStart.Checked = Not mnuAutoStart.Checked
         If mnuAutoStart.Checked Then
@@ -605,7 +605,7 @@ Public Class Frmmain
     ''' SelectedItems indexes stay valid during the loop; only after every removal do WriteINI(),
     ''' readSettingInI and readini run, and then Frmset is hidden.
     ''' </summary>
-    Private Sub 修改ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMdel.Click
+    Private Sub TSMdel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMdel.Click
         Dim index As Integer
         If Lvw.SelectedItems.Count > 0 Then
             For index = Lvw.SelectedItems.Count - 1 To 0 Step -1
@@ -625,7 +625,7 @@ Public Class Frmmain
     ''' Bound to TSMnew: closes any open Frmset, prepares it with setLbltype1 and sets isnew before
     ''' showing it again.
     ''' </summary>
-    Private Sub 删除ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMnew.Click
+    Private Sub TSMnew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMnew.Click
 
         Frmset.Close()
         setLbltype1()
@@ -638,7 +638,7 @@ Public Class Frmmain
     ''' <summary>
     ''' Bound to TSMchange; editing needs at least one selected row.
     ''' </summary>
-    Private Sub 暂停ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMchange.Click
+    Private Sub TSMchange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMchange.Click
 
         If Lvw.SelectedItems.Count > 0 Then
             SetFrmsetSetting()
@@ -650,7 +650,7 @@ Public Class Frmmain
     ''' Bound to TSMpause, and acts on the first selected row only. That row's Index is also its
     ''' tipsclass slot and, plus one, its INI section number, so row 0 is written under "tips1".
     ''' </summary>
-    Private Sub 新建提醒ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMpause.Click
+    Private Sub TSMpause_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMpause.Click
         If Lvw.SelectedItems.Count > 0 Then
 
             If Not Lvw.SelectedItems(0).SubItems(3).Text = "暂停" Then
@@ -722,14 +722,14 @@ Public Class Frmmain
         End If
 
     End Sub
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnabout.Click
+    Private Sub Btnabout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnabout.Click
         Frmabout.Show()
     End Sub
     ''' <summary>
     ''' Lvw and PnlSetting occupy the same 408x298 area at (70, 40), so this button and BtnSetting
     ''' each show one and hide the other.
     ''' </summary>
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btntips.Click
+    Private Sub Btntips_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btntips.Click
         Lvw.Visible = True
 
         PnlSetting.Visible = False
