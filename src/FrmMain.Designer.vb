@@ -29,14 +29,14 @@ Partial Class Frmmain
         Me.PicMin = New System.Windows.Forms.PictureBox()
         Me.NotifyIcon1 = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.CMS = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.提醒ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.新建ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.提醒ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripSeparator()
         Me.TSMenuShowMain = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.免打扰模式ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem7 = New System.Windows.Forms.ToolStripSeparator()
+        Me.选项ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.设置ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuAutoStart = New System.Windows.Forms.ToolStripMenuItem()
         Me.检查更新ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -62,8 +62,8 @@ Partial Class Frmmain
         Me.TSMchange = New System.Windows.Forms.ToolStripMenuItem()
         Me.TSMpause = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.备份提醒ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.导入提醒ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.导入提醒ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.Btnabout = New System.Windows.Forms.Button()
         Me.PnlSetting = New System.Windows.Forms.Panel()
         Me.Chkoldtips = New System.Windows.Forms.CheckBox()
@@ -131,22 +131,22 @@ Partial Class Frmmain
         '
         'CMS
         '
-        Me.CMS.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ToolStripMenuItem4, Me.TSMenuShowMain, Me.ToolStripMenuItem6, Me.ToolStripMenuItem7, Me.设置ToolStripMenuItem, Me.退出ToolStripMenuItem})
+        Me.CMS.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.新建ToolStripMenuItem, Me.ToolStripMenuItem4, Me.TSMenuShowMain, Me.免打扰模式ToolStripMenuItem, Me.ToolStripMenuItem7, Me.选项ToolStripMenuItem, Me.退出ToolStripMenuItem})
         Me.CMS.Name = "ContextMenuStrip1"
         Me.CMS.Size = New System.Drawing.Size(137, 126)
         '
-        'ToolStripMenuItem1
+        '新建ToolStripMenuItem
         '
-        Me.ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.提醒ToolStripMenuItem1})
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(136, 22)
-        Me.ToolStripMenuItem1.Text = "新建"
+        Me.新建ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.提醒ToolStripMenuItem})
+        Me.新建ToolStripMenuItem.Name = "新建ToolStripMenuItem"
+        Me.新建ToolStripMenuItem.Size = New System.Drawing.Size(136, 22)
+        Me.新建ToolStripMenuItem.Text = "新建"
         '
-        '提醒ToolStripMenuItem1
+        '提醒ToolStripMenuItem
         '
-        Me.提醒ToolStripMenuItem1.Name = "提醒ToolStripMenuItem1"
-        Me.提醒ToolStripMenuItem1.Size = New System.Drawing.Size(100, 22)
-        Me.提醒ToolStripMenuItem1.Text = "提醒"
+        Me.提醒ToolStripMenuItem.Name = "提醒ToolStripMenuItem"
+        Me.提醒ToolStripMenuItem.Size = New System.Drawing.Size(100, 22)
+        Me.提醒ToolStripMenuItem.Text = "提醒"
         '
         'ToolStripMenuItem4
         '
@@ -159,29 +159,29 @@ Partial Class Frmmain
         Me.TSMenuShowMain.Size = New System.Drawing.Size(136, 22)
         Me.TSMenuShowMain.Text = "显示界面"
         '
-        'ToolStripMenuItem6
+        '免打扰模式ToolStripMenuItem
         '
-        Me.ToolStripMenuItem6.Name = "ToolStripMenuItem6"
-        Me.ToolStripMenuItem6.Size = New System.Drawing.Size(136, 22)
-        Me.ToolStripMenuItem6.Text = "免打扰模式"
+        Me.免打扰模式ToolStripMenuItem.Name = "免打扰模式ToolStripMenuItem"
+        Me.免打扰模式ToolStripMenuItem.Size = New System.Drawing.Size(136, 22)
+        Me.免打扰模式ToolStripMenuItem.Text = "免打扰模式"
         '
         'ToolStripMenuItem7
         '
         Me.ToolStripMenuItem7.Name = "ToolStripMenuItem7"
         Me.ToolStripMenuItem7.Size = New System.Drawing.Size(133, 6)
         '
+        '选项ToolStripMenuItem
+        '
+        Me.选项ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.设置ToolStripMenuItem, Me.ToolStripSeparator1, Me.mnuAutoStart, Me.检查更新ToolStripMenuItem, Me.访问官网ToolStripMenuItem, Me.帮助ToolStripMenuItem, Me.关于软件ToolStripMenuItem})
+        Me.选项ToolStripMenuItem.Name = "选项ToolStripMenuItem"
+        Me.选项ToolStripMenuItem.Size = New System.Drawing.Size(136, 22)
+        Me.选项ToolStripMenuItem.Text = "选项"
+        '
         '设置ToolStripMenuItem
         '
-        Me.设置ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem2, Me.ToolStripSeparator1, Me.mnuAutoStart, Me.检查更新ToolStripMenuItem, Me.访问官网ToolStripMenuItem, Me.帮助ToolStripMenuItem, Me.关于软件ToolStripMenuItem})
         Me.设置ToolStripMenuItem.Name = "设置ToolStripMenuItem"
-        Me.设置ToolStripMenuItem.Size = New System.Drawing.Size(136, 22)
-        Me.设置ToolStripMenuItem.Text = "选项"
-        '
-        'ToolStripMenuItem2
-        '
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(124, 22)
-        Me.ToolStripMenuItem2.Text = "设置"
+        Me.设置ToolStripMenuItem.Size = New System.Drawing.Size(124, 22)
+        Me.设置ToolStripMenuItem.Text = "设置"
         '
         'ToolStripSeparator1
         '
@@ -323,7 +323,7 @@ Partial Class Frmmain
         '
         'CMSLvw
         '
-        Me.CMSLvw.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSMnew, Me.TSMdel, Me.TSMchange, Me.TSMpause, Me.ToolStripMenuItem3, Me.导入提醒ToolStripMenuItem, Me.导入提醒ToolStripMenuItem1})
+        Me.CMSLvw.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSMnew, Me.TSMdel, Me.TSMchange, Me.TSMpause, Me.ToolStripMenuItem3, Me.备份提醒ToolStripMenuItem, Me.导入提醒ToolStripMenuItem})
         Me.CMSLvw.Name = "CMSLvw"
         Me.CMSLvw.Size = New System.Drawing.Size(125, 142)
         '
@@ -356,17 +356,17 @@ Partial Class Frmmain
         Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
         Me.ToolStripMenuItem3.Size = New System.Drawing.Size(121, 6)
         '
+        '备份提醒ToolStripMenuItem
+        '
+        Me.备份提醒ToolStripMenuItem.Name = "备份提醒ToolStripMenuItem"
+        Me.备份提醒ToolStripMenuItem.Size = New System.Drawing.Size(124, 22)
+        Me.备份提醒ToolStripMenuItem.Text = "备份提醒"
+        '
         '导入提醒ToolStripMenuItem
         '
         Me.导入提醒ToolStripMenuItem.Name = "导入提醒ToolStripMenuItem"
         Me.导入提醒ToolStripMenuItem.Size = New System.Drawing.Size(124, 22)
-        Me.导入提醒ToolStripMenuItem.Text = "备份提醒"
-        '
-        '导入提醒ToolStripMenuItem1
-        '
-        Me.导入提醒ToolStripMenuItem1.Name = "导入提醒ToolStripMenuItem1"
-        Me.导入提醒ToolStripMenuItem1.Size = New System.Drawing.Size(124, 22)
-        Me.导入提醒ToolStripMenuItem1.Text = "导入提醒"
+        Me.导入提醒ToolStripMenuItem.Text = "导入提醒"
         '
         'Btnabout
         '
@@ -547,7 +547,7 @@ Partial Class Frmmain
     Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
     Friend WithEvents CMS As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents TSMenuShowMain As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents 设置ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 选项ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuAutoStart As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 退出ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FD As System.Windows.Forms.OpenFileDialog
@@ -574,10 +574,10 @@ Partial Class Frmmain
     Friend WithEvents 访问官网ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 关于软件ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Picmenu As System.Windows.Forms.PictureBox
-    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents 提醒ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 新建ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 提醒ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BtnSetting As System.Windows.Forms.Button
-    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 设置ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ChkAutoload As System.Windows.Forms.CheckBox
     Friend WithEvents LblTipStartPosition As System.Windows.Forms.Label
@@ -587,12 +587,12 @@ Partial Class Frmmain
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents TimerMusic As System.Windows.Forms.Timer
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 备份提醒ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 导入提醒ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents 导入提醒ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SFD As System.Windows.Forms.SaveFileDialog
     Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 免打扰模式ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents TimerNodisturb As System.Windows.Forms.Timer
     Friend WithEvents 帮助ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -788,7 +788,7 @@ Public Class Frmmain
     ''' Reuses the settings button handler, so it only switches to the panel and does not show a
     ''' hidden window.
     ''' </summary>
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub 设置ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 设置ToolStripMenuItem.Click
         BtnSetting_Click(sender, e)
 
     End Sub
@@ -819,7 +819,7 @@ Public Class Frmmain
     ''' Tray 新建 &gt; 提醒 path: unlike TSMnew it shows the main window first and does not close Frmset
     ''' beforehand.
     ''' </summary>
-    Private Sub 提醒ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 提醒ToolStripMenuItem1.Click
+    Private Sub 提醒ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 提醒ToolStripMenuItem.Click
 
         setLbltype1()
         isnew = True
@@ -904,7 +904,7 @@ Public Class Frmmain
 
     End Sub
 
-    Private Sub 导入提醒ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 导入提醒ToolStripMenuItem.Click
+    Private Sub 备份提醒ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 备份提醒ToolStripMenuItem.Click
 
         ' Backup copies remind.eit from the startup folder to the chosen path, overwriting any
         ' existing file; success is reported only if the destination exists afterwards.
@@ -919,7 +919,7 @@ Public Class Frmmain
 
     End Sub
 
-    Private Sub 导入提醒ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles 导入提醒ToolStripMenuItem1.Click
+    Private Sub 导入提醒ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 导入提醒ToolStripMenuItem.Click
 
         ' FD is the same dialog whose designer filter lists mp3 and wav files; this sets its
         ' filter to eit and leaves it that way for later uses, and the chosen file goes to
@@ -936,15 +936,15 @@ Public Class Frmmain
 
     End Sub
 
-    Private Sub ToolStripMenuItem6_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem6.Click
+    Private Sub 免打扰模式ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 免打扰模式ToolStripMenuItem.Click
 
         ' Do-not-disturb stops the reminder Timer entirely, so nothing opens while it is on, and
         ' times that pass meanwhile are never caught up because Timer_Tick matches only the
         ' current second; TimerNodisturb blinks the label instead.
-        ToolStripMenuItem6.Checked = Not ToolStripMenuItem6.Checked
-        Timer.Enabled = Not ToolStripMenuItem6.Checked
-        TimerNodisturb.Enabled = ToolStripMenuItem6.Checked
-        If ToolStripMenuItem6.Checked = False Then
+        免打扰模式ToolStripMenuItem.Checked = Not 免打扰模式ToolStripMenuItem.Checked
+        Timer.Enabled = Not 免打扰模式ToolStripMenuItem.Checked
+        TimerNodisturb.Enabled = 免打扰模式ToolStripMenuItem.Checked
+        If 免打扰模式ToolStripMenuItem.Checked = False Then
             LblSoftName.Text = "Easyintimer(轻松记)"
 
         Else

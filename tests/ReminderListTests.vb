@@ -96,10 +96,10 @@ Public Class ReminderListTests
         Dim backup As String = IO.Path.Combine(Application.StartupPath, "backup.eit")
         File.Delete(backup)
         Reload(Tip("甲", Yesterday, 2), Tip("乙", Yesterday, 2))
-        Assert.That(Answer(Sub() MainWindow.导入提醒ToolStripMenuItem.PerformClick(), MainWindow.SFD, backup), [Is].EqualTo({"备份成功"}))
+        Assert.That(Answer(Sub() MainWindow.备份提醒ToolStripMenuItem.PerformClick(), MainWindow.SFD, backup), [Is].EqualTo({"备份成功"}))
         Assert.That(File.ReadAllText(backup), [Is].EqualTo(File.ReadAllText(path)))
         Reload(Tip("丙", Yesterday, 2))
-        Answer(Sub() MainWindow.导入提醒ToolStripMenuItem1.PerformClick(), MainWindow.FD, backup)
+        Answer(Sub() MainWindow.导入提醒ToolStripMenuItem.PerformClick(), MainWindow.FD, backup)
         Assert.That(ReadTips(path).Select(Function(t) t.name), [Is].EqualTo({"丙", "甲", "乙"}))
         Assert.That(Column(1), [Is].EqualTo({"丙", "甲", "乙"}))
     End Sub
