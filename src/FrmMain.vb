@@ -128,11 +128,11 @@ Public Class Frmmain
 
     ''' <summary>
     ''' Closing through the picture box exits the whole application, not just this window, after
-    ''' delall and delFlie(tmpfile) run; the tray exit item does the same.
+    ''' delall and delFile(tmpfile) run; the tray exit item does the same.
     ''' </summary>
     Private Sub PicClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicClose.Click
         delall()
-        delFlie(tmpfile)
+        delFile(tmpfile)
         Application.Exit()
     End Sub
 
@@ -167,7 +167,7 @@ Public Class Frmmain
 
     Private Sub 退出ToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 退出ToolStripMenuItem.Click
         delall()
-        delFlie(tmpfile)
+        delFile(tmpfile)
         Application.Exit()
 
     End Sub
@@ -660,7 +660,7 @@ Public Class Frmmain
             Else
 
                 ' Resuming first marks the reminder 有效 and then rechecks types 1 and 7. A one-time
-                ' reminder whose time is not after Now, or a type-7 one for which Type7isvalid
+                ' reminder whose time is not after Now, or a type-7 one for which Type7isExpired
                 ' returns True, is stored as 过期 instead.
                 tipsclass(Lvw.SelectedItems(0).Index).isvalid = "有效"
                 If tipsclass(Lvw.SelectedItems(0).Index).tipstype = 1 Then
@@ -699,7 +699,7 @@ Public Class Frmmain
 
                     If Not tipsclass(Lvw.SelectedItems(0).Index).isvalid = "暂停" Then
 
-                        If Type7isvalid(tipsclass(Lvw.SelectedItems(0).Index).tipstime) Then
+                        If Type7isExpired(tipsclass(Lvw.SelectedItems(0).Index).tipstime) Then
                             tipsclass(Lvw.SelectedItems(0).Index).isvalid = "过期"
                         End If
                     Else

@@ -132,7 +132,7 @@ Module Mdlmain
                 Try
                     If .isvalid <> "暂停" Then
                         If .tipstype = 1 AndAlso If(.isLunarCalendar, CDate(FrmCalendar.Cdr.CtoGDay2(Split(.tipstime, " ")(0)).ToString("yyyy/MM/dd") & " " & Split(.tipstime, " ")(1)), CDate(.tipstime)) <= Now Then .isvalid = "过期"
-                        If .tipstype = 7 AndAlso Type7isvalid(.tipstime) Then .isvalid = "过期"
+                        If .tipstype = 7 AndAlso Type7isExpired(.tipstime) Then .isvalid = "过期"
                     End If
                 Catch ex As Exception
                 End Try
@@ -237,7 +237,7 @@ Module Mdlmain
     ''' <summary>
     ''' True when a custom reminder has no due time left.
     ''' </summary>
-    Public Function Type7isvalid(ByVal tipstime As String) As Boolean
+    Public Function Type7isExpired(ByVal tipstime As String) As Boolean
         Return Not Type7Times(tipstime).Any(Function(t) t >= NowSecond())
     End Function
 
@@ -246,7 +246,7 @@ Module Mdlmain
     ''' </summary>
     Public Sub Playmusic(ByVal musicfile As String)
         delall()
-        delFlie(tmpfile)
+        delFile(tmpfile)
         tmpfile = IO.Path.Combine(IO.Path.GetTempPath(), "Easyintimer" & IO.Path.GetExtension(musicfile))
         IO.File.Copy(musicfile, tmpfile, True)
         CmusicName = tmpfile
@@ -276,7 +276,7 @@ Module Mdlmain
         mciSendString("close all", Nothing, 0, IntPtr.Zero)
     End Sub
 
-    Public Sub delFlie(ByVal file As String)
+    Public Sub delFile(ByVal file As String)
         If file <> "" AndAlso IO.File.Exists(file) Then IO.File.Delete(file)
     End Sub
 

@@ -307,8 +307,7 @@ Module setfrmset
                     Frmmain.Lvw.SelectedItems(0).SubItems(3).Text = tipsclass(itm).isvalid
                     WriteINI("tips" & Trim(itm + 1), "isvalid", tipsclass(itm).isvalid, path)
                 Case 7
-                    ' Type7isvalid returning True is what marks a custom reminder "过期" here.
-                    If Type7isvalid(tipsclass(itm).tipstime) Then
+                    If Type7isExpired(tipsclass(itm).tipstime) Then
                         tipsclass(itm).isvalid = "过期"
                     Else
                         If tipsclass(itm).isvalid <> "暂停" Then tipsclass(itm).isvalid = "有效"

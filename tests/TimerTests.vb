@@ -83,8 +83,8 @@ Public Class TimerTests
         Dim start As String = Today.AddDays(-1).ToString("yyyy/MM/dd")
         Dim rules As String = start & "|2天2时 08:00 1 a|30分 00:00 0 b|1天 00:00 1 c|"
         Assert.That(GetType7Time(rules), [Is].EqualTo(Today.AddDays(1).AddHours(10.5).ToString("yyyy/MM/dd HH:mm:ss")))
-        Assert.That(Type7isvalid(rules), [Is].False)
+        Assert.That(Type7isExpired(rules), [Is].False)
         Assert.That(GetType7Time(start & "|1天 08:00 1 a|"), [Is].EqualTo(Date.MaxValue.ToString("yyyy/MM/dd HH:mm:ss")))
-        Assert.That(Type7isvalid(start & "|1天 08:00 1 a|"), [Is].True)
+        Assert.That(Type7isExpired(start & "|1天 08:00 1 a|"), [Is].True)
     End Sub
 End Class
