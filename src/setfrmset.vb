@@ -26,7 +26,6 @@ Module setfrmset
     ''' found, otherwise True. It only reads the form and never saves.
     ''' </summary>
     Public Function CheckTips() As Boolean
-        Dim tips As String = ""
         Dim error_str As String = ""
         Dim tipstime As String = ""
         ' Shared flag for the selection helpers. Getweekselect and getdayselect only ever set it
@@ -126,10 +125,10 @@ Module setfrmset
     ''' </summary>
     Public Sub ChangeSet(itm As Integer)
         ' Becomes True when any field is written; this decides whether readini runs at the end.
-        Dim CheckType As Boolean = False
+        Dim isChanged As Boolean = False
         Dim isweekselect As Boolean = True
         Dim tipstime As String = "",
-            i As String
+            cycle As String
         With Frmset
             Select Case gettipstype(.Lbltipstype.Text)
                 Case 1
@@ -195,11 +194,11 @@ Module setfrmset
                         ' Rebuilds the three boxes from the stored text. The part after the last
                         ' space, e.g. "1/2/30", splits at its slashes into day 1, hour 2 and
                         ' minute 30.
-                        i = Mid(tipsclass(itm).tipstime, InStrRev(tipsclass(itm).tipstime, " ") + 1)
-                        .TxtCircleDay.Text = Mid(i, 1, InStr(i, "/") - 1)
-                        i = Mid(i, InStr(i, "/") + 1)
-                        .TxtCircleHour.Text = Mid(i, 1, InStr(i, "/") - 1)
-                        .TxtCircleMinute.Text = Mid(i, InStr(i, "/") + 1)
+                        cycle = Mid(tipsclass(itm).tipstime, InStrRev(tipsclass(itm).tipstime, " ") + 1)
+                        .TxtCircleDay.Text = Mid(cycle, 1, InStr(cycle, "/") - 1)
+                        cycle = Mid(cycle, InStr(cycle, "/") + 1)
+                        .TxtCircleHour.Text = Mid(cycle, 1, InStr(cycle, "/") - 1)
+                        .TxtCircleMinute.Text = Mid(cycle, InStr(cycle, "/") + 1)
                         ' Leaves the caret in the day box and exits before anything is saved.
                         .TxtCircleDay.Select()
                         Exit Sub
@@ -232,7 +231,7 @@ Module setfrmset
                 ' Because of Option Compare Text, a change in letter case alone does not count as
                 ' a change. The type number is written only here, so it is saved only when the
                 ' time text differs.
-                CheckType = True
+                isChanged = True
                 tipsclass(itm).tipstime = tipstime
                 tipsclass(itm).tipstype = gettipstype(.Lbltipstype.Text)
                 ' The list columns are 1 for the name, 2 for the time, 3 for the validity state
@@ -245,14 +244,14 @@ Module setfrmset
             End If
 
             If tipsclass(itm).isLunarCalendar <> .ChkChineseDate.Checked Then
-                CheckType = True
+                isChanged = True
                 tipsclass(itm).isLunarCalendar = .ChkChineseDate.Checked
                 WriteINI("tips" & Trim(itm + 1), "isLunarCalendar", If(tipsclass(itm).isLunarCalendar, "1", "0"), path)
             End If
 
             ''如果任务名称发生了变化 那么保存，列表需要更新
             If tipsclass(itm).name <> .Txtname.Text Then
-                CheckType = True
+                isChanged = True
                 tipsclass(itm).name = .Txtname.Text
                 Frmmain.Lvw.SelectedItems(0).SubItems(1).Text = tipsclass(itm).name
                 WriteINI("tips" & Trim(itm + 1), "name", tipsclass(itm).name, path)
@@ -260,7 +259,7 @@ Module setfrmset
 
             ''如果提醒备注发生了变化 那么保存，列表需要更新
             If tipsclass(itm).tipstext <> .Txttipstext.Text Then
-                CheckType = True
+                isChanged = True
                 tipsclass(itm).tipstext = .Txttipstext.Text
                 Frmmain.Lvw.SelectedItems(0).SubItems(4).Text = tipsclass(itm).tipstext
                 WriteINI("tips" & Trim(itm + 1), "tipstext", tipsclass(itm).tipstext, path)
@@ -268,7 +267,7 @@ Module setfrmset
 
             ''如果铃声名称发生了变化 那么保存，列表不用更新
             If tipsclass(itm).tipsmusic <> .CBmusic.Text Then
-                CheckType = True
+                isChanged = True
                 ' The music name has no list column, so only tipsclass and the file are updated.
                 tipsclass(itm).tipsmusic = .CBmusic.Text
                 WriteINI("tips" & Trim(itm + 1), "tipsmusic", tipsclass(itm).tipsmusic, path)
@@ -276,7 +275,7 @@ Module setfrmset
 
             ''如果播放模式发生了变化 那么就保存，
             If tipsclass(itm).tipsmusictype <> getcbmusictype(Trim(.Lblmusictype.Text)) Then
-                CheckType = True
+                isChanged = True
                 ' Stored as the number from getcbmusictype, not as the label text.
                 tipsclass(itm).tipsmusictype = getcbmusictype(Trim(.Lblmusictype.Text))
                 WriteINI("tips" & Trim(itm + 1), "tipsmusictype", tipsclass(itm).tipsmusictype, path)
@@ -325,7 +324,7 @@ Module setfrmset
 
             ' The reload runs only after at least one field was written. A save that only rewrote
             ' the validity state does not trigger it.
-            If CheckType = True Then Call readini()
+            If isChanged = True Then Call readini()
         End With
     End Sub
     ''' <summary>
@@ -382,9 +381,9 @@ Module setfrmset
     ''' Turns a trimmed type label into the number 1 to 7 stored in tipstype. An unknown label shows
     ''' a warning and counts as type 1, the one-off type.
     ''' </summary>
-    Public Function gettipstype(musictype As String) As Integer
+    Public Function gettipstype(typelabel As String) As Integer
         With Frmset
-            Select Case Trim(musictype)
+            Select Case Trim(typelabel)
                 Case "指定时间"
                     Return 1
                 Case "每天重复"
@@ -952,13 +951,13 @@ Module setfrmset
     ''' before the first "|", empties the list and adds one numbered row per entry.
     ''' </summary>
     Public Sub setlvwDefine(itm As Integer)
-        Dim timestr As String, i As Integer, days As Integer, itmStr As String, hours As String, minutes As String, note As String
+        Dim timestr As String, i As Integer, row As Integer, itmStr As String, fromTime As String, fromFlag As String, note As String
         Dim lvtm As ListViewItem
         With Frmset
             setLbltype7()
             .DTDate.Value = CDate(Mid(tipsclass(itm).tipstime, 1, InStr(tipsclass(itm).tipstime, "|") - 1))
             timestr = Mid(tipsclass(itm).tipstime, InStr(tipsclass(itm).tipstime, "|") + 1)
-            days = 1
+            row = 1
 
             If .LvwDefine.Items.Count > 0 Then
                 ' Removes rows from the last one down, so the remaining indexes stay valid while
@@ -974,23 +973,23 @@ Module setfrmset
             ' loop.
             Do While InStr(timestr, "|") > 0
                 itmStr = Mid(timestr, 1, InStr(timestr, "|") - 1)
-                ' For "1天 08:00 1 x", hours becomes "08:00 1 x", minutes "1 x" and note "x"; each
+                ' For "1天 08:00 1 x", fromTime becomes "08:00 1 x", fromFlag "1 x" and note "x"; each
                 ' is the rest after the next space.
-                hours = Mid(itmStr, InStr(itmStr, " ") + 1)
-                minutes = Mid(hours, InStr(hours, " ") + 1)
-                note = Mid(minutes, InStr(minutes, " ") + 1)
+                fromTime = Mid(itmStr, InStr(itmStr, " ") + 1)
+                fromFlag = Mid(fromTime, InStr(fromTime, " ") + 1)
+                note = Mid(fromFlag, InStr(fromFlag, " ") + 1)
                 ' The first column is a running row number starting at 1.
-                lvtm = .LvwDefine.Items.Add(days)
+                lvtm = .LvwDefine.Items.Add(row)
                 ' The first two cells keep the space they were cut at, e.g. "1天 " and "08:00 ".
                 ' The flag becomes "是" for 1 and "否" otherwise, and the note cell is the text
                 ' after the note's last space.
-                lvtm.SubItems.AddRange(New String() {Mid(itmStr, 1, InStr(itmStr, " ")), Mid(hours, 1, InStr(hours, " ")), If(Trim(Mid(minutes, 1, InStr(minutes, " "))) = "1", "是", "否"), Mid(note, InStrRev(note, " ") + 1)})
+                lvtm.SubItems.AddRange(New String() {Mid(itmStr, 1, InStr(itmStr, " ")), Mid(fromTime, 1, InStr(fromTime, " ")), If(Trim(Mid(fromFlag, 1, InStr(fromFlag, " "))) = "1", "是", "否"), Mid(note, InStrRev(note, " ") + 1)})
                 If InStr(timestr, "|") > 0 Then
                     timestr = Mid(timestr, InStr(timestr, "|") + 1)
                 Else
                     Exit Do
                 End If
-                days = days + 1
+                row = row + 1
             Loop
         End With
     End Sub
