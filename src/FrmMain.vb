@@ -477,10 +477,10 @@ Public Class Frmmain
                 frmtip(x).TxtTiptext.Text = tipsclass(tipnum(x)).tipstext
                 frmtip(x).Show()
 
-                ' Music type "3" skips sound; "1" also enables TimerMusic, which restarts the
+                ' Music type 3 skips sound; 1 also enables TimerMusic, which restarts the
                 ' track whenever MCI reports it stopped.
-                If tipsclass(tipnum(x)).tipsmusictype <> "3" Then
-                    If tipsclass(tipnum(x)).tipsmusictype = "1" Then
+                If tipsclass(tipnum(x)).tipsmusictype <> 3 Then
+                    If tipsclass(tipnum(x)).tipsmusictype = 1 Then
                         TimerMusic.Enabled = True
                     End If
                     Playmusic(tipsclass(tipnum(x)).tipstempmusic)
@@ -510,9 +510,8 @@ Public Class Frmmain
             End If
         Else
             CurVersion = Getcurversion(Application.StartupPath + "\update.exe")
-            ' Getcurversion is called a second time here; a result of Nothing means no version
-            ' could be read, and the check ends.
-            If Not Getcurversion(Application.StartupPath + "\update.exe") = Nothing Then
+            ' A result of Nothing means no version could be read, and the check ends.
+            If Not CurVersion = Nothing Then
                 MsgBox(CurVersion)
             Else
                 MsgBox("未检测到在线升级程序版本！")
@@ -533,13 +532,12 @@ Public Class Frmmain
 
             Dim sourceCode As String
             sourceCode = myStreamReader.ReadToEnd
-            Dim h As String = sourceCode
             '-释放流资源
             myStreamReader.Close()
             ' The reply must be a bare number: CDbl throws on anything else, which lands in the
             ' Catch with the same message as a failed request. Values above 1001 report a newer
             ' version.
-            If CDbl(h) > 1001 Then
+            If CDbl(sourceCode) > 1001 Then
 
                 MsgBox("有新版本")
             Else
@@ -656,7 +654,7 @@ Public Class Frmmain
             If Not Lvw.SelectedItems(0).SubItems(3).Text = "暂停" Then
                 tipsclass(Lvw.SelectedItems(0).Index).isvalid = "暂停"
                 Lvw.SelectedItems(0).SubItems(3).Text = tipsclass(Lvw.SelectedItems(0).Index).isvalid
-                WriteINI("tips" + Trim(CStr(Lvw.SelectedItems(0).Index + 1)), "isvalid", tipsclass(Lvw.SelectedItems(0).Index).isvalid, path)
+                WriteINI("tips" & (Lvw.SelectedItems(0).Index + 1), "isvalid", tipsclass(Lvw.SelectedItems(0).Index).isvalid, path)
             Else
 
                 ' Resuming first marks the reminder 有效 and then rechecks types 1 and 7. A one-time
@@ -713,7 +711,7 @@ Public Class Frmmain
                 ' Column and INI receive the final status, so a one-time reminder whose time
                 ' passed while paused comes back as 过期.
                 Lvw.SelectedItems(0).SubItems(3).Text = tipsclass(Lvw.SelectedItems(0).Index).isvalid
-                WriteINI("tips" + Trim(CStr(Lvw.SelectedItems(0).Index + 1)), "isvalid", tipsclass(Lvw.SelectedItems(0).Index).isvalid, path)
+                WriteINI("tips" & (Lvw.SelectedItems(0).Index + 1), "isvalid", tipsclass(Lvw.SelectedItems(0).Index).isvalid, path)
 
             End If
 
@@ -800,7 +798,7 @@ Public Class Frmmain
         Dim fi As New FileInfo(path)
 
         If fi.Exists Then
-            WriteINI("Options", "TipStartPosition", Trim(CStr(CbTipStartPosition.SelectedIndex + 1)), path)
+            WriteINI("Options", "TipStartPosition", CStr(CbTipStartPosition.SelectedIndex + 1), path)
 
         Else
             WriteINI("Options", "TipStartPosition", "1", path)
@@ -881,17 +879,13 @@ Public Class Frmmain
         ' Len(s) passing its size.
         Dim s As String = StrDup(256, Chr(0))
 
-        Dim ss As String = "status mp3 mode"
-
-        Call mciSendString(ss, s, Len(s), 0)
+        Call mciSendString("status mp3 mode", s, Len(s), IntPtr.Zero)
 
         ' When the device aliased mp3 reports stopped, the track named by CmusicName is closed,
         ' reopened under the same alias and played again, so playback loops while TimerMusic runs.
         If InStr(s, "stopped", vbTextCompare) Then
 
-            ss = "close mp3"
-
-            Call mciSendString(ss, Nothing, 0, IntPtr.Zero)
+            Call mciSendString("close mp3", Nothing, 0, IntPtr.Zero)
 
             Call mciSendString("open " & CmusicName & " alias mp3", Nothing, 0, IntPtr.Zero)
 
@@ -911,7 +905,7 @@ Public Class Frmmain
         SFD.Filter = "eit|*.eit"
         SFD.FileName = ""
         If Not SFD.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
-            File.Copy(Application.StartupPath + "\remind.eit", SFD.FileName, True)
+            File.Copy(path, SFD.FileName, True)
             If File.Exists(SFD.FileName) Then
                 MsgBox("备份成功")
             End If

@@ -51,7 +51,7 @@ Public Class Frmset
     ''' Moves the picked date to the lunar day chosen in the list, as SetFrmsetSetting does.
     ''' </summary>
     Private Sub CBChineseDay_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBChineseDay.SelectedIndexChanged
-        If CBChineseDay.SelectedIndex >= 0 Then DTDate.Value = CDate(FrmCalendar.Cdr.CtoGDay(CBChineseDay.Text))
+        If CBChineseDay.SelectedIndex >= 0 Then DTDate.Value = FrmCalendar.Cdr.CtoGDay(CBChineseDay.Text)
     End Sub
 
     Private Sub Lblmusictype_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lblmusictype.Click

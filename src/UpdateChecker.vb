@@ -8,11 +8,10 @@ Module UpdateChecker
             '发送请求，获得响应的结果
             Using stmReader As New System.IO.StreamReader(s_Req.GetResponse.GetResponseStream)
             Dim strhtml As String = stmReader.ReadToEnd
-            Dim isnew As String = strhtml
             stmReader.Close()
             ' The body is converted to a number here, so "1002" shows the new-version box and
             ' "1001" the up-to-date one.
-            If isnew > 1001 Then
+            If strhtml > 1001 Then
                 '进行相关操作
                 MsgBox("有新版本")
             Else

@@ -237,16 +237,16 @@ Module setfrmset
                 ' The list columns are 1 for the name, 2 for the time, 3 for the validity state
                 ' and 4 for the note.
                 Frmmain.Lvw.SelectedItems(0).SubItems(2).Text = tipsclass(itm).tipstime
-                ' Trim turns the one-based number into the section name, so index 0 is written
-                ' under "tips1".
-                WriteINI("tips" & Trim(itm + 1), "tipstime", tipsclass(itm).tipstime, path)
-                WriteINI("tips" & Trim(itm + 1), "tipstype", tipsclass(itm).tipstype, path)
+                ' The section is "tips" and the one-based number, so index 0 is written under
+                ' "tips1".
+                WriteINI("tips" & (itm + 1), "tipstime", tipsclass(itm).tipstime, path)
+                WriteINI("tips" & (itm + 1), "tipstype", tipsclass(itm).tipstype, path)
             End If
 
             If tipsclass(itm).isLunarCalendar <> .ChkChineseDate.Checked Then
                 isChanged = True
                 tipsclass(itm).isLunarCalendar = .ChkChineseDate.Checked
-                WriteINI("tips" & Trim(itm + 1), "isLunarCalendar", If(tipsclass(itm).isLunarCalendar, "1", "0"), path)
+                WriteINI("tips" & (itm + 1), "isLunarCalendar", If(tipsclass(itm).isLunarCalendar, "1", "0"), path)
             End If
 
             ''如果任务名称发生了变化 那么保存，列表需要更新
@@ -254,7 +254,7 @@ Module setfrmset
                 isChanged = True
                 tipsclass(itm).name = .Txtname.Text
                 Frmmain.Lvw.SelectedItems(0).SubItems(1).Text = tipsclass(itm).name
-                WriteINI("tips" & Trim(itm + 1), "name", tipsclass(itm).name, path)
+                WriteINI("tips" & (itm + 1), "name", tipsclass(itm).name, path)
             End If
 
             ''如果提醒备注发生了变化 那么保存，列表需要更新
@@ -262,7 +262,7 @@ Module setfrmset
                 isChanged = True
                 tipsclass(itm).tipstext = .Txttipstext.Text
                 Frmmain.Lvw.SelectedItems(0).SubItems(4).Text = tipsclass(itm).tipstext
-                WriteINI("tips" & Trim(itm + 1), "tipstext", tipsclass(itm).tipstext, path)
+                WriteINI("tips" & (itm + 1), "tipstext", tipsclass(itm).tipstext, path)
             End If
 
             ''如果铃声名称发生了变化 那么保存，列表不用更新
@@ -270,7 +270,7 @@ Module setfrmset
                 isChanged = True
                 ' The music name has no list column, so only tipsclass and the file are updated.
                 tipsclass(itm).tipsmusic = .CBmusic.Text
-                WriteINI("tips" & Trim(itm + 1), "tipsmusic", tipsclass(itm).tipsmusic, path)
+                WriteINI("tips" & (itm + 1), "tipsmusic", tipsclass(itm).tipsmusic, path)
             End If
 
             ''如果播放模式发生了变化 那么就保存，
@@ -278,7 +278,7 @@ Module setfrmset
                 isChanged = True
                 ' Stored as the number from getcbmusictype, not as the label text.
                 tipsclass(itm).tipsmusictype = getcbmusictype(Trim(.Lblmusictype.Text))
-                WriteINI("tips" & Trim(itm + 1), "tipsmusictype", tipsclass(itm).tipsmusictype, path)
+                WriteINI("tips" & (itm + 1), "tipsmusictype", tipsclass(itm).tipsmusictype, path)
             End If
 
             ' Recomputed and written on every save, whether or not a field changed. It uses the
@@ -304,7 +304,7 @@ Module setfrmset
                         End If
                     End If
                     Frmmain.Lvw.SelectedItems(0).SubItems(3).Text = tipsclass(itm).isvalid
-                    WriteINI("tips" & Trim(itm + 1), "isvalid", tipsclass(itm).isvalid, path)
+                    WriteINI("tips" & (itm + 1), "isvalid", tipsclass(itm).isvalid, path)
                 Case 7
                     If Type7isExpired(tipsclass(itm).tipstime) Then
                         tipsclass(itm).isvalid = "过期"
@@ -313,13 +313,13 @@ Module setfrmset
                     End If
 
                     Frmmain.Lvw.SelectedItems(0).SubItems(3).Text = tipsclass(itm).isvalid
-                    WriteINI("tips" & Trim(itm + 1), "isvalid", tipsclass(itm).isvalid, path)
+                    WriteINI("tips" & (itm + 1), "isvalid", tipsclass(itm).isvalid, path)
                 Case Else
                     ' Repeating types 2 to 6 never expire in this step; they become "有效" unless
                     ' paused.
                     If tipsclass(itm).isvalid <> "暂停" Then tipsclass(itm).isvalid = "有效"
                     Frmmain.Lvw.SelectedItems(0).SubItems(3).Text = tipsclass(itm).isvalid
-                    WriteINI("tips" & Trim(itm + 1), "isvalid", tipsclass(itm).isvalid, path)
+                    WriteINI("tips" & (itm + 1), "isvalid", tipsclass(itm).isvalid, path)
             End Select
 
             ' The reload runs only after at least one field was written. A save that only rewrote
@@ -1027,7 +1027,7 @@ Module setfrmset
                         ' The date part before the first space is converted with mode 1 for the
                         ' combo, and DTDate is then set from that combo text through CtoGDay.
                         .CBChineseDay.Text = FrmCalendar.Cdr.ChineseDayNumberorNormal(tipsclass(tipsID).tipstime.Substring(0, InStr(tipsclass(tipsID).tipstime, " ") - 1), 1)
-                        .DTDate.Value = CDate(FrmCalendar.Cdr.CtoGDay(.CBChineseDay.Text))
+                        .DTDate.Value = FrmCalendar.Cdr.CtoGDay(.CBChineseDay.Text)
                         .chkday31.Visible = False
                     Else
                         .ChkChineseDate.Checked = False
@@ -1068,14 +1068,14 @@ Module setfrmset
                         ' characters is the lunar month/day, and Mid from 9 is the time. This
                         ' year's occurrence is converted with CtoGDay2 and compared with Now; if
                         ' it has passed, next year's lunar date fills the combo.
-                        If CDate(FrmCalendar.Cdr.CtoGDay2(Now.ToString("yyyy/") & Mid(tipsclass(tipsID).tipstime, 3, 5).ToString).ToString("yyyy/MM/dd") & " " & Mid(tipsclass(tipsID).tipstime, 9)) < Now Then
+                        If CDate(FrmCalendar.Cdr.CtoGDay2(Now.ToString("yyyy/") & Mid(tipsclass(tipsID).tipstime, 3, 5)).ToString("yyyy/MM/dd") & " " & Mid(tipsclass(tipsID).tipstime, 9)) < Now Then
                             ' Substring is zero-based, so Substring(2, 5) takes the same five
                             ' characters as Mid(tipstime, 3, 5).
                             .CBChineseDay.Text = FrmCalendar.Cdr.ChineseDayNumberorNormal((Now.Year + 1).ToString() & "/" & tipsclass(tipsID).tipstime.Substring(2, 5), 1)
-                            .DTDate.Value = CDate(FrmCalendar.Cdr.CtoGDay(.CBChineseDay.Text))
+                            .DTDate.Value = FrmCalendar.Cdr.CtoGDay(.CBChineseDay.Text)
                         Else
                             .CBChineseDay.Text = FrmCalendar.Cdr.ChineseDayNumberorNormal(Now.Year.ToString() & "/" & tipsclass(tipsID).tipstime.Substring(2, 5), 1)
-                            .DTDate.Value = CDate(FrmCalendar.Cdr.CtoGDay(.CBChineseDay.Text))
+                            .DTDate.Value = FrmCalendar.Cdr.CtoGDay(.CBChineseDay.Text)
                         End If
                         .DTTime.Value = CDate(Now.ToString("yyyy/") & Mid(tipsclass(tipsID).tipstime, 3))
                     Else
